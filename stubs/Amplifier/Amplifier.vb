@@ -11,7 +11,6 @@ Module Amplifier
 
     Sub Main(ByVal args As String())
         Dim listener As New TcpListener(IPAddress.Loopback, 80)
-        listener.Server.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, True)
         listener.Start()
         Do
             Using client As TcpClient = listener.AcceptTcpClient()
