@@ -168,7 +168,7 @@ Public Class Form1
                     ' tenths of a watt; 9 to 13 alarm status; 16 PTT; 17 power range; 18 to 24
                     ' alarm flags.
                     sArray = Split(ReadResponse(ns), ",")
-                    If sArray.Length > 16 Then
+                    If sArray.Length > 24 Then
 
                         If sArray(0) <> "123" Then
                             Exit Try

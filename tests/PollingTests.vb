@@ -94,11 +94,13 @@ Public Class PollingTests
         Connected(Sample, Sub(form)
                               Assert.True(WaitFor(Function() form.Button2.Enabled))
                               Dim changed As String = WithField(2, "120")
-                              For Each reply As String In {"124" & changed.Substring(3), String.Join(",", changed.Split(","c), 0, 16)}
+                              ' The last one, cut to 24 fields, would switch to the 600 scale if it were read.
+                              For Each reply As String In {"124" & changed.Substring(3), String.Join(",", changed.Split(","c), 0, 16), String.Join(",", WithField(17, "1").Split(","c), 0, 24)}
                                   File.WriteAllText(amplifier.Readings, reply)
                                   amplifier.Clear()
                                   Assert.True(WaitFor(Function() amplifier.Asked("/data")))
                                   Assert.Equal("Voltage: " & 13.8 & " V", form.Label1.Text)
+                                  Assert.Equal(1200, form.ProgressBar1.Maximum)
                               Next
                           End Sub)
     End Sub
