@@ -43,7 +43,6 @@ Public Class Form1
     ''' one character, so the reply is expected to be single-byte text.
     ''' </summary>
     Public Function ReadResponse(ByVal ns As NetworkStream) As String
-        Dim strResponse As String = "Response: "
         Dim bytRead As Byte
         Dim sResponse As String = ""
 
@@ -83,9 +82,7 @@ Public Class Form1
                     Console.WriteLine("Connected. Sending request...")
                     Dim ns As NetworkStream = tcpClient.GetStream()
 
-                    Dim sTmp As String = strGet
-
-                    Dim bytReq As Byte() = System.Text.Encoding.ASCII.GetBytes(sTmp)
+                    Dim bytReq As Byte() = System.Text.Encoding.ASCII.GetBytes(strGet)
 
                     If ns.CanWrite Then
                         ns.Write(bytReq, 0, bytReq.Length)
@@ -134,8 +131,7 @@ Public Class Form1
                     Dim ns As NetworkStream = tcpClient.GetStream()
                     ' Send a request:
 
-                    Dim sTmp As String = strGet
-                    Dim bytReq As Byte() = System.Text.Encoding.ASCII.GetBytes(sTmp)
+                    Dim bytReq As Byte() = System.Text.Encoding.ASCII.GetBytes(strGet)
 
                     Dim sArray As String()
 
@@ -359,9 +355,7 @@ Public Class Form1
                     Console.WriteLine("Connected. Sending request...")
                     Dim ns As NetworkStream = tcpClient.GetStream()
 
-                    Dim sTmp As String = strGet
-
-                    Dim bytReq As Byte() = System.Text.Encoding.ASCII.GetBytes(sTmp)
+                    Dim bytReq As Byte() = System.Text.Encoding.ASCII.GetBytes(strGet)
 
                     If ns.CanWrite Then
                         ns.Write(bytReq, 0, bytReq.Length)
