@@ -287,7 +287,7 @@ Public Class Form1
                             Else
                                 ProgressBar1.Value = ProgressBar1.Maximum
                             End If
-                            If Val((Trim(sArray(6)))) <= ProgressBar2.Maximum Then
+                            If Val(Trim(sArray(6))) <= ProgressBar2.Maximum Then
                                 ' Raw tenths go straight into the bar: a reflected field of 455
                                 ' fills 455 of 1200 units, and the label below shows 45.5 W.
                                 ProgressBar2.Value = Val(Trim(sArray(6)))
@@ -474,10 +474,10 @@ Public Class Form1
     ''' </summary>
     Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         If range = 0 Then
-            Button3.Text = "432 MHz" & "/" & "50 MHz"
+            Button3.Text = "432 MHz/50 MHz"
             range = 1
         Else
-            Button3.Text = "144 MHz" & "/" & "70 MHz"
+            Button3.Text = "144 MHz/70 MHz"
             range = 0
         End If
     End Sub
